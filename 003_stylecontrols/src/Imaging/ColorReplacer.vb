@@ -1,0 +1,73 @@
+Imports System.Drawing
+Imports System.ComponentModel
+
+Namespace Imaging
+Partial Public Class ColorReplacer
+    Inherits Component
+    Private start, last As Color
+    Private pic As Image
+
+
+    Property CurrentColor() As Color
+        Get
+            Return start
+        End Get
+        Set(value As Color)
+            start = value
+
+        End Set
+    End Property
+    Property NewColor() As Color
+        Get
+            Return last
+        End Get
+        Set(value As Color)
+            last = value
+        End Set
+    End Property
+    Property image() As Image
+        Get
+            Return pic
+        End Get
+        Set(value As Image)
+            pic = value
+        End Set
+    End Property
+    Private ReadOnly Property rect() As Rectangle
+        Get
+            Return (New Rectangle(0, 0, image.Width, image.Height))
+        End Get
+    End Property
+
+    Public EditedPoints() As Point
+
+    ''' <summary>
+    ''' Any exception returns the unedited image. EditedPoints may already hold the new search
+    ''' result by then.
+    ''' </summary>
+    Public Function RunReplace(ByVal save As Boolean, Optional ByVal SaveTo As String = "") As Image
+        Try
+            EditedPoints = PixelSearch()
+            Dim count As Integer = 0
+
+            Dim newimg As Bitmap = New Bitmap(image)
+
+            Do Until count = EditedPoints.Count
+                newimg.SetPixel(EditedPoints(count).X, EditedPoints(count).Y, NewColor)
+                count += 1
+            Loop
+
+            ' The file is written only when save is True and more than one point changed.
+            If EditedPoints.Count > 1 And save = True Then
+                newimg.Save(SaveTo)
+            End If
+            Return newimg
+        Catch ex As Exception
+            Return image
+        End Try
+    End Function
+
+
+End Class
+
+End Namespace

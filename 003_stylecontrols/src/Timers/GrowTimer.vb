@@ -1,0 +1,55 @@
+Imports System.ComponentModel
+Namespace Timers
+''' <summary>
+''' This timer never stops itself and keeps ticking after reaching the size until disabled.
+''' TargetControl must be set before it is enabled.
+''' </summary>
+<Description("This timer expands a control when enabaled")> Public Class GrowTimer
+    Inherits Timer
+    Private target As Control
+    Private growheight1 As Integer
+    Private growwidth1 As Integer
+
+
+
+    <Description("The the control to be expanded")> Public Property TargetControl() As Control
+        Get
+            Return target
+        End Get
+        Set(ByVal value As Control)
+            target = value
+        End Set
+    End Property
+
+    <Description("The desired end height in pixels")> Public Property MaxHeight() As Integer
+        Get
+            Return growheight1
+        End Get
+        Set(ByVal value As Integer)
+            growheight1 = value
+
+        End Set
+    End Property
+    <Description("The desired end width in pixels")> Public Property MaxWidth() As Integer
+        Get
+            Return growwidth1
+        End Get
+        Set(ByVal value As Integer)
+            growwidth1 = value
+        End Set
+    End Property
+
+    Private Sub growTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Tick
+        ' Adds 2 pixels and shifts 1 back, so the control grows evenly on both sides. The test is
+        ' <=, so it can pass the target: width 100 with MaxWidth 100 ends at 102.
+        If TargetControl.Width <= MaxWidth Then
+            TargetControl.Width += 2
+            TargetControl.Left -= 1
+        End If
+        If TargetControl.Height <= MaxHeight Then
+            TargetControl.Height += 2
+            TargetControl.Top -= 1
+        End If
+    End Sub
+End Class
+End Namespace

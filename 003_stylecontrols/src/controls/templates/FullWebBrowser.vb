@@ -1,0 +1,36 @@
+Imports style_controls.GradientControls.styles
+
+Namespace controls.templates
+<System.ComponentModel.Description("An editable web browser with navigation buttons and a box for an url.")> Public Class FullWebBrowser
+
+
+    ''' <summary>
+    ''' Does nothing when there is no history to go back to.
+    ''' </summary>
+    Private Sub CustomButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackButton.Click
+        If WebBrowser.CanGoBack Then
+            WebBrowser.GoBack()
+
+        End If
+    End Sub
+
+    Private Sub CustomButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardButton.Click
+        If WebBrowser.CanGoForward Then
+            WebBrowser.GoForward()
+
+        End If
+    End Sub
+
+    Private Sub CustomButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavigationButton.Click
+        ' RunWorkerAsync throws if the previous navigation is still running, so a second click
+        ' must wait for it to finish.
+        BackgroundWorker1.RunWorkerAsync()
+
+    End Sub
+
+
+    Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        WebBrowser.Navigate(UrlContainer.Text)
+    End Sub
+End Class
+End Namespace
