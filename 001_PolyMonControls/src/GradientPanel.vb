@@ -183,7 +183,7 @@ Imports System.Drawing.Drawing2D, System.ComponentModel
         Height = CSng(rectD.Height - Offset - borderWidthD)
 
         'Outline square corners.
-        If _Border.Radius = 0 Then
+        If borderRadiusD <= 0 Then
             GradientPathD.AddLine(Left, Top, Left + Width, Top)
             GradientPathD.AddLine(Left + Width, Top, Left + Width, Top + Height)
             GradientPathD.AddLine(Left + Width, Top + Height, Left, Top + Height)

@@ -245,6 +245,16 @@ Partial Public Class MoveControl
     _CtlPanel.BringToFront()
   End Sub
 
+  ''' <summary>
+  ''' Places the move glyph at the bound control's top, _MoveGlyphXOffset in from its left, in design
+  ''' surface client coordinates. With no control bound it does nothing.
+  ''' </summary>
+  Private Sub CalculateAllBounds()
+    If _BoundControl Is Nothing Then Return
+    Dim CtlLoc As Point = _DesignSurface.PointToClient(_BoundControl.Parent.PointToScreen(_BoundControl.Location))
+    _MoveGlyphRect = New Rectangle(CtlLoc.X + _MoveGlyphXOffset, CtlLoc.Y, _MoveGlyphSize, _MoveGlyphSize)
+  End Sub
+
 #End Region
 
 #Region "Proximity tracking"

@@ -312,13 +312,13 @@ Public Class RotatedLabel
                     totalY = Me.Padding.Top
                 Case ContentAlignment.MiddleLeft
                     totalX = Me.Padding.Left
-                    totalY = Math.Max(Me.Padding.Top, Me.Padding.Top + (tHeight - Me.Padding.Top - Me.Padding.Top - totalH) / 2)
+                    totalY = Math.Max(Me.Padding.Top, Me.Padding.Top + (tHeight - Me.Padding.Top - Me.Padding.Bottom - totalH) / 2)
                 Case ContentAlignment.MiddleRight
                     totalX = Math.Max(Me.Padding.Left, Me.Padding.Left + (tWidth - Me.Padding.Left - Me.Padding.Right - totalW))
-                    totalY = Math.Max(Me.Padding.Top, Me.Padding.Top + (tHeight - Me.Padding.Top - Me.Padding.Top - totalH) / 2)
+                    totalY = Math.Max(Me.Padding.Top, Me.Padding.Top + (tHeight - Me.Padding.Top - Me.Padding.Bottom - totalH) / 2)
                 Case ContentAlignment.MiddleCenter
                     totalX = Math.Max(Me.Padding.Left, Me.Padding.Left + (tWidth - Me.Padding.Left - Me.Padding.Right - totalW) / 2)
-                    totalY = Math.Max(Me.Padding.Top, Me.Padding.Top + (tHeight - Me.Padding.Top - Me.Padding.Top - totalH) / 2)
+                    totalY = Math.Max(Me.Padding.Top, Me.Padding.Top + (tHeight - Me.Padding.Top - Me.Padding.Bottom - totalH) / 2)
                 Case ContentAlignment.BottomLeft
                     totalX = Me.Padding.Left
                     totalY = Math.Max(Me.Padding.Top, Me.Padding.Top + (tHeight - Me.Padding.Top - Me.Padding.Bottom - totalH))

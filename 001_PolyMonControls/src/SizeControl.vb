@@ -451,6 +451,29 @@ Partial Public Class SizeControl
     End Sub
 
     ''' <summary>
+    ''' Centres the eight handle rectangles on the corners and edge midpoints of the bound control, in
+    ''' design surface client coordinates.
+    ''' </summary>
+    Private Sub CalculateAllBounds()
+        Dim CtlLoc As Point = Me._DesignSurface.PointToClient(Me._BoundControl.Parent.PointToScreen(Me._BoundControl.Location))
+        Dim GlyphSize As New Size(Me._SizingGlyphsSize, Me._SizingGlyphsSize)
+        Dim LeftX As Integer = CtlLoc.X - Me._SizingGlyphsSize \ 2
+        Dim CenterX As Integer = LeftX + Me._BoundControl.Width \ 2
+        Dim RightX As Integer = LeftX + Me._BoundControl.Width
+        Dim TopY As Integer = CtlLoc.Y - Me._SizingGlyphsSize \ 2
+        Dim MiddleY As Integer = TopY + Me._BoundControl.Height \ 2
+        Dim BottomY As Integer = TopY + Me._BoundControl.Height
+        Me._TopLeftRect = New Rectangle(New Point(LeftX, TopY), GlyphSize)
+        Me._MiddleLeftRect = New Rectangle(New Point(LeftX, MiddleY), GlyphSize)
+        Me._BottomLeftRect = New Rectangle(New Point(LeftX, BottomY), GlyphSize)
+        Me._TopCenterRect = New Rectangle(New Point(CenterX, TopY), GlyphSize)
+        Me._BottomCenterRect = New Rectangle(New Point(CenterX, BottomY), GlyphSize)
+        Me._TopRightRect = New Rectangle(New Point(RightX, TopY), GlyphSize)
+        Me._MiddleRightRect = New Rectangle(New Point(RightX, MiddleY), GlyphSize)
+        Me._BottomRightRect = New Rectangle(New Point(RightX, BottomY), GlyphSize)
+    End Sub
+
+    ''' <summary>
     ''' Rebuilds the snap list from the design surface at the start of every resize, so the targets
     ''' reflect the layout at that moment. _DesignerControls stays Nothing until the first resize
     ''' starts.

@@ -108,7 +108,7 @@ Partial Public Class Main
     Friend WithEvents MenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents VersionLabel As System.Windows.Forms.Label
+    Friend VersionLabel As System.Windows.Forms.Label
 
     'Windows Form Designer generated code
     <System.Diagnostics.DebuggerStepThrough()>

@@ -1,3 +1,4 @@
+Namespace GradientControls
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class gradientBase
     Inherits System.Windows.Forms.Control
@@ -25,3 +26,4 @@ Partial Class gradientBase
         components = New System.ComponentModel.Container()
     End Sub
 End Class
+End Namespace

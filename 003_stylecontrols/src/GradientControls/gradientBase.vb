@@ -135,8 +135,8 @@ Public Class gradientBase
         ' gives (3, 3, 94, 34).
         Dim r1 As New Rectangle(Me.BorderSize, Me.BorderSize, Me.Width - (Me.BorderSize * 2), Me.Height - (Me.BorderSize * 2))
         Dim sf As New StringFormat
-        sf.LineAlignment = TextAlinment_horizantal
-        sf.Alignment = TextAlinment_vertical
+        sf.LineAlignment = TextAlinment_vertical
+        sf.Alignment = TextAlinment_horizantal
         Dim g As Graphics = e.Graphics
         Dim lgbrush As New Drawing2D.LinearGradientBrush(r, BackColor, BackColor, s.GradientAngle)
         Dim font_color As New SolidBrush(Me.ForeColor)

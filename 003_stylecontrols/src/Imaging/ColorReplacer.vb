@@ -42,6 +42,21 @@ Partial Public Class ColorReplacer
     Public EditedPoints() As Point
 
     ''' <summary>
+    ''' Every point of image whose pixel is CurrentColor, row by row. The colours are compared by
+    ''' ToArgb, because GetPixel returns unnamed colours.
+    ''' </summary>
+    Private Function PixelSearch() As Point()
+        Dim found As New List(Of Point)
+        Dim bmp As New Bitmap(image)
+        For y As Integer = 0 To rect.Height - 1
+            For x As Integer = 0 To rect.Width - 1
+                If bmp.GetPixel(x, y).ToArgb = CurrentColor.ToArgb Then found.Add(New Point(x, y))
+            Next
+        Next
+        Return found.ToArray
+    End Function
+
+    ''' <summary>
     ''' Any exception returns the unedited image. EditedPoints may already hold the new search
     ''' result by then.
     ''' </summary>
@@ -57,8 +72,8 @@ Partial Public Class ColorReplacer
                 count += 1
             Loop
 
-            ' The file is written only when save is True and more than one point changed.
-            If EditedPoints.Count > 1 And save = True Then
+            ' The file is written only when save is True and at least one point changed.
+            If EditedPoints.Count > 0 And save = True Then
                 newimg.Save(SaveTo)
             End If
             Return newimg

@@ -45,7 +45,7 @@ Public Class CustomAnimation
 
 
     End Sub
-    Sub color(ByVal changeR As Integer, ByVal changeG As Integer, ByVal changeB As Integer, ByVal ControlColor As Color)
+    Sub color(ByVal changeR As Integer, ByVal changeG As Integer, ByVal changeB As Integer, ByRef ControlColor As Color)
 
         If ControlColor.R + changeR < 256 And ControlColor.R + changeR >= 0 Then
             ControlColor = Drawing.Color.FromArgb(ControlColor.R + changeR, ControlColor.G, ControlColor.B)

@@ -67,6 +67,7 @@ Namespace Timers
                 flipwidth = False
                 TargetControl.Width -= 1
                 _w = 1
+                c = 0
             End If
             If _w = -1 Then
                 TargetControl.Width += 1
@@ -99,6 +100,7 @@ Namespace Timers
                 flipheight = False
                 TargetControl.Height -= 1
                 _h = 1
+                c1 = 0
             End If
             If _h = -1 Then
                 TargetControl.Height += 1

@@ -40,13 +40,13 @@ Namespace Timers
     End Property
 
     Private Sub growTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Tick
-        ' Adds 2 pixels and shifts 1 back, so the control grows evenly on both sides. The test is
-        ' <=, so it can pass the target: width 100 with MaxWidth 100 ends at 102.
-        If TargetControl.Width <= MaxWidth Then
+        ' Adds 2 pixels and shifts 1 back, so the control grows evenly on both sides. A step is
+        ' taken only while it stays within the target: width 90 with MaxWidth 100 ends at 100.
+        If TargetControl.Width + 2 <= MaxWidth Then
             TargetControl.Width += 2
             TargetControl.Left -= 1
         End If
-        If TargetControl.Height <= MaxHeight Then
+        If TargetControl.Height + 2 <= MaxHeight Then
             TargetControl.Height += 2
             TargetControl.Top -= 1
         End If

@@ -41,17 +41,17 @@ Namespace Timers
 
         ''' <summary>
         ''' Each tick takes 2 pixels off width and height and moves Left and Top 1 pixel, keeping
-        ''' the centre fixed. The &gt;= check lets one step pass the minimum: width 100 with
-        ''' MinimumWidth 50 ends at 48 after 26 ticks. The timer is never stopped here, and
+        ''' the centre fixed. A step is taken only while it stays within the minimum: width 100
+        ''' with MinimumWidth 50 ends at 50 after 25 ticks. The timer is never stopped here, and
         ''' TargetControl must be set before it ticks.
         ''' </summary>
         Private Sub shrinkTimer_Tick(sender As Object, e As EventArgs) Handles MyBase.Tick
-            If TargetControl.Width >= MinimumWidth Then
+            If TargetControl.Width - 2 >= MinimumWidth Then
                 TargetControl.Width -= 2
                 TargetControl.Left += 1
 
             End If
-            If TargetControl.Height >= MinimumHeight Then
+            If TargetControl.Height - 2 >= MinimumHeight Then
                 TargetControl.Height -= 2
                 TargetControl.Top += 1
             End If

@@ -1,13 +1,14 @@
 Imports System.ComponentModel
 Namespace controls
 <Description("Animates the text of this control")> Public Class scrolling_text
-
+    Private initial As String = ""
 
     <Description("The initial text for the control")> Public Property Initial_Text() As String
         Get
-            Return Label1.Text
+            Return initial
         End Get
         Set(ByVal value As String)
+            initial = value
             Label1.Text = value
         End Set
     End Property
@@ -30,9 +31,8 @@ Namespace controls
     End Property
 
     ''' <summary>
-    ''' Drops the first character each tick. Once the label is empty it restarts from the control's
-    ''' own Text, not Initial_Text. E.g. "abc" shows "bc", "c", "", then Text. The designer default
-    ''' ticks every 10 ms.
+    ''' Drops the first character each tick. Once the label is empty it restarts from Initial_Text.
+    ''' E.g. "abc" shows "bc", "c", "", then "abc". The designer default ticks every 10 ms.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
@@ -40,7 +40,7 @@ Namespace controls
         If Label1.Text.Count > 0 Then
             Label1.Text = Label1.Text.Remove(0, 1)
         Else
-            Label1.Text = Me.Text
+            Label1.Text = initial
         End If
 
     End Sub
