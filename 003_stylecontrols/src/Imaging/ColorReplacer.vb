@@ -47,12 +47,13 @@ Partial Public Class ColorReplacer
     ''' </summary>
     Private Function PixelSearch() As Point()
         Dim found As New List(Of Point)
-        Dim bmp As New Bitmap(image)
-        For y As Integer = 0 To rect.Height - 1
-            For x As Integer = 0 To rect.Width - 1
-                If bmp.GetPixel(x, y).ToArgb = CurrentColor.ToArgb Then found.Add(New Point(x, y))
+        Using bmp As New Bitmap(image)
+            For y As Integer = 0 To rect.Height - 1
+                For x As Integer = 0 To rect.Width - 1
+                    If bmp.GetPixel(x, y).ToArgb = CurrentColor.ToArgb Then found.Add(New Point(x, y))
+                Next
             Next
-        Next
+        End Using
         Return found.ToArray
     End Function
 

@@ -5,7 +5,7 @@ Namespace controls
 
     <Description("The initial text for the control")> Public Property Initial_Text() As String
         Get
-            Return initial
+            Return Label1.Text
         End Get
         Set(ByVal value As String)
             initial = value
