@@ -45,26 +45,26 @@ Public Class PaintingTests
         gauge.LEDStyle.OffColor = Color.Black
         gauge.Threshold1.Color = Color.Blue
         gauge.Threshold2.Color = Color.Red
-        Dim bmp As Bitmap = Render(gauge)
-        ' Ten LEDs 27.2 wide with gaps of 2 share the 290 pixels inside the padding.
+        Assert.Equal({"on", "on", "on", "on", "on", "blue", "blue", "red", "off", "off"}, LEDColours(Render(gauge)))
+
+        gauge.Range.Min = 50
+        gauge.Range.Max = 150
+        gauge.Value = 50
+        Assert.Equal({"blue", "off", "off"}, LEDColours(Render(gauge)).Take(3).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' Names the colour at the centre of each of ten LEDs 27.2 wide with gaps of 2, which share the
+    ''' 290 pixels inside the default padding.
+    ''' </summary>
+    Private Shared Function LEDColours(ByVal bmp As Bitmap) As String()
         Dim colours As New List(Of String)
         For led As Integer = 0 To 9
             Dim c As Color = bmp.GetPixel(CInt(5 + led * 29.2 + 13.6), 30)
             colours.Add(If(c.R > 200 AndAlso c.G < 100, "red", If(c.G > 200 AndAlso c.R < 100, "on", If(c.B > 200 AndAlso c.R < 100, "blue", If(Math.Max(c.R, Math.Max(c.G, c.B)) < 100, "off", c.ToString())))))
         Next
-        Assert.Equal({"on", "on", "on", "on", "on", "blue", "blue", "red", "off", "off"}, colours.ToArray())
-
-        gauge.Range.Min = 50
-        gauge.Range.Max = 150
-        gauge.Value = 50
-        colours.Clear()
-        bmp = Render(gauge)
-        For led As Integer = 0 To 2
-            Dim c As Color = bmp.GetPixel(CInt(5 + led * 29.2 + 13.6), 30)
-            colours.Add(If(c.B > 200, "blue", If(c.R > 200, "red", "off")))
-        Next
-        Assert.Equal({"blue", "off", "off"}, colours.ToArray())
-    End Sub
+        Return colours.ToArray()
+    End Function
 
     <Fact>
     Public Sub LEDGaugeDrawsItsCaptionBesideAndItsValueBelowTheLEDs()
