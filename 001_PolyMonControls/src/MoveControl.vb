@@ -548,7 +548,7 @@ Partial Public Class MoveControl
     _BoundControl.Anchor = _BoundControlAnchorFlags
     _BoundControl.Dock = _BoundControlDockStyle
     _IsMoving = False
-    _CtlPanel.SendToBack()
+    _CtlPanel.BringToFront()
     _BoundControl.Invalidate()
   End Sub
 

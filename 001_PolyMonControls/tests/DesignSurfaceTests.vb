@@ -68,6 +68,8 @@ Public Class DesignSurfaceTests
         Assert.Same(box, target.Parent)
         Assert.Equal(New Point(20, 20), target.Location)
         Assert.Equal(AnchorStyles.Top Or AnchorStyles.Right, target.Anchor)
+        ' The glyph stays in front, so the control can be dragged again.
+        Assert.Equal(0, surface.Controls.GetChildIndex(glyph))
     End Sub
 
     ''' <summary>
