@@ -213,13 +213,16 @@ Imports System.Drawing.Drawing2D, System.ComponentModel
         If _Background.FillStyle = BackgroundType.FillStyles.Gradient Then
             Dim brushD As LinearGradientBrush
             ' The brush rectangle adds Offset back, so the gradient runs slightly past the path
-            ' and reaches its end colour at the edges. A zero width or height here makes the
-            ' LinearGradientBrush constructor throw.
-            brushD = New LinearGradientBrush(New Rectangle(CInt(Left), CInt(Top), CInt(Width + Offset), CInt(Height + Offset)), _Background.BackColor1, _Background.BackColor2, _Background.FillGradientStyle)
+            ' and reaches its end colour at the edges. The LinearGradientBrush constructor rejects
+            ' a zero width or height, so a panel no wider or taller than its border gets 1.
+            brushD = New LinearGradientBrush(New Rectangle(CInt(Left), CInt(Top), Math.Max(1, CInt(Width + Offset)), Math.Max(1, CInt(Height + Offset))), _Background.BackColor1, _Background.BackColor2, _Background.FillGradientStyle)
             myG.FillPath(brushD, GradientPathD)
+            brushD.Dispose()
         Else
             ' Solid fill uses BackColor1 only. BackColor2 applies only to the gradient.
-            myG.FillPath(New SolidBrush(_Background.BackColor1), GradientPathD)
+            Using brushD As New SolidBrush(_Background.BackColor1)
+                myG.FillPath(brushD, GradientPathD)
+            End Using
         End If
 
         'Outline the path.
@@ -229,7 +232,9 @@ Imports System.Drawing.Drawing2D, System.ComponentModel
             ' Centre alignment is what the half-width inset of Left and Top relies on.
             penD.Alignment = PenAlignment.Center
             myG.DrawPath(penD, GradientPathD)
+            penD.Dispose()
         End If
+        GradientPathD.Dispose()
     End Sub
 
     '****************************************************************************
@@ -290,13 +295,13 @@ Imports System.Drawing.Drawing2D, System.ComponentModel
             End Get
             Set(ByVal Value As Integer)
                 _BorderRadius = Value
-                ' Negative radii are treated as square corners.
-                If _BorderRadius < 0 Then _BorderRadius = 0
                 'Limit radius
                 With _ParentControl.ClientRectangle
                     If .Height < (_BorderRadius + _BorderWidth) * 2 Then _BorderRadius = .Height \ 2 - _BorderWidth
                     If .Width < (_BorderRadius + _BorderWidth) * 2 Then _BorderRadius = .Width \ 2 - _BorderWidth
                 End With
+                ' Negative radii, given or left by the limit, are treated as square corners.
+                If _BorderRadius < 0 Then _BorderRadius = 0
                 RaiseEvent PropertyChanged("Radius")
             End Set
         End Property

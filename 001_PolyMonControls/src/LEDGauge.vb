@@ -356,35 +356,42 @@ Public Class LEDGauge
         If _Background.FillStyle = BackgroundType.FillStyles.Gradient Then
             Dim GradientBrush As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(ClientRectangle, _Background.BackColor1, _Background.BackColor2, _Background.FillGradientStyle)
             G.FillRectangle(GradientBrush, Rect)
+            GradientBrush.Dispose()
         Else
-            G.FillRectangle(New SolidBrush(_Background.BackColor1), Rect)
+            Using BackBrush As New SolidBrush(_Background.BackColor1)
+                G.FillRectangle(BackBrush, Rect)
+            End Using
         End If
     End Sub
     Private Sub DrawGaugeLabel(ByVal G As Graphics, ByVal RectF As RectangleF)
         'draw gauge label
-        G.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), RectF)
+        Using TextBrush As New SolidBrush(Me.ForeColor)
+            G.DrawString(Me.Text, Me.Font, TextBrush, RectF)
+        End Using
     End Sub
     Private Sub DrawValueLabel(ByVal G As Graphics, ByVal RectF As RectangleF)
         Dim LabelSize As SizeF
         Dim ValueX As Single
+        Dim ValueBrush As New SolidBrush(_GaugeValueLabel.ForeColor)
 
         Select Case _GaugeValueLabel.LabelPosition
             Case GaugeValueLabel.GaugeValuePositions.Left
                 ' The Double is converted to text implicitly, so its format follows the current
                 ' culture. Drawing into RectF wraps and clips the text to the value row.
-                G.DrawString(_GaugeValue, _GaugeValueLabel.Font, New SolidBrush(_GaugeValueLabel.ForeColor), RectF)
+                G.DrawString(_GaugeValue, _GaugeValueLabel.Font, ValueBrush, RectF)
             Case GaugeValueLabel.GaugeValuePositions.Center
                 LabelSize = G.MeasureString(_GaugeValue, _GaugeValueLabel.Font)
                 ' With a row 247 wide and text 20 wide, the text starts at X + 113.5.
                 ValueX = RectF.X + (RectF.Width - LabelSize.Width) / 2
-                G.DrawString(_GaugeValue, _GaugeValueLabel.Font, New SolidBrush(_GaugeValueLabel.ForeColor), ValueX, RectF.Y)
+                G.DrawString(_GaugeValue, _GaugeValueLabel.Font, ValueBrush, ValueX, RectF.Y)
             Case GaugeValueLabel.GaugeValuePositions.Right
                 LabelSize = G.MeasureString(_GaugeValue, _GaugeValueLabel.Font)
                 ' The right edge of the text meets the right edge of the row. Text wider than the
                 ' row starts left of RectF.X.
                 ValueX = (RectF.X + RectF.Width - LabelSize.Width)
-                G.DrawString(_GaugeValue, _GaugeValueLabel.Font, New SolidBrush(_GaugeValueLabel.ForeColor), ValueX, RectF.Y)
+                G.DrawString(_GaugeValue, _GaugeValueLabel.Font, ValueBrush, ValueX, RectF.Y)
         End Select
+        ValueBrush.Dispose()
 
     End Sub
     Private Sub DrawGauge(ByVal G As Graphics, ByVal RectF As RectangleF)
@@ -451,6 +458,7 @@ Public Class LEDGauge
                     .InterpolationColors = ColorBalance
                 End With
                 G.FillRectangle(GradientBrush, FillRect)
+                GradientBrush.Dispose()
             ' The square is centred in the LED's cell, so square LEDs line up along the middle of
             ' the row.
             Case LEDType.LEDStyles.Square
@@ -464,6 +472,7 @@ Public Class LEDGauge
                     .InterpolationColors = ColorBalance
                 End With
                 G.FillRectangle(GradientBrush, FillRect)
+                GradientBrush.Dispose()
             Case LEDType.LEDStyles.Elliptical
                 'Elliptical LEDs are filled with a gradient fill.
 
@@ -475,6 +484,7 @@ Public Class LEDGauge
                     .InterpolationColors = ColorBalance
                 End With
                 G.FillEllipse(GradientBrush, FillRect)
+                GradientBrush.Dispose()
             Case LEDType.LEDStyles.Circular
                 'Circular LEDs are filled with a gradient fill
                 'in the largest square that can be contained in RectF.
@@ -494,6 +504,7 @@ Public Class LEDGauge
                     .InterpolationColors = ColorBalance
                 End With
                 G.FillEllipse(GradientBrush, FillRect)
+                GradientBrush.Dispose()
         End Select
 
         'Restore the original SmoothingMode 

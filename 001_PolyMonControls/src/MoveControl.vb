@@ -232,7 +232,9 @@ Partial Public Class MoveControl
         .Location = _MoveGlyphRect.Location
         .Size = _MoveGlyphRect.Size
         ' This draws directly on the panel's surface outside the normal paint cycle.
-        ControlPaint.DrawContainerGrabHandle(_CtlPanel.CreateGraphics, _CtlPanel.ClientRectangle)
+        Using g As Graphics = _CtlPanel.CreateGraphics
+          ControlPaint.DrawContainerGrabHandle(g, _CtlPanel.ClientRectangle)
+        End Using
         .BringToFront()
       End With
       _DesignSurface.Invalidate()
@@ -273,6 +275,7 @@ Partial Public Class MoveControl
           If Result Is Nothing Then
             Return ctl
           End If
+          Return Result
         End If
       End If
     Next
@@ -535,6 +538,7 @@ Partial Public Class MoveControl
   ''' the control was bound.
   ''' </summary>
   Private Sub MouseUp_MoveGlyph(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    If Not _IsMoving Then Return
     Dim NewParent As Control = FindNewParent(_DesignSurface, _BoundControl, DirectCast(sender, Control).PointToScreen(e.Location))
     If NewParent IsNot Nothing Then
       ' The location is computed before Controls.Add, while Location is still relative to the

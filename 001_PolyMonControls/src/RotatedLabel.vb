@@ -243,9 +243,11 @@ Public Class RotatedLabel
                                                                        Me._Background.BackColor2, _
                                                                        Me._Background.FillGradientStyle)
             G.FillRectangle(br, Rect)
+            br.Dispose()
         Else
             Dim br As New SolidBrush(Me._Background.BackColor1)
             G.FillRectangle(br, Rect)
+            br.Dispose()
         End If
         Return
     End Sub
@@ -372,7 +374,7 @@ Public Class RotatedLabel
         myG.DrawString(Me.Text, Me.Font, myBrush, textLocation.X, textLocation.Y)
 
         myG.ResetTransform()
-        myG.Dispose()
+        myBrush.Dispose()
     End Sub
 
     Private Sub RotatedLabel_ForeColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ForeColorChanged

@@ -195,6 +195,7 @@ Partial Public Class SizeControl
                 ElseIf (Me._BoundControl IsNot Value) Then
                     'Removing events that we were using on the bound control.
                     RemoveHandler Me._BoundControl.LocationChanged, AddressOf Me.ControlLocationChanged
+                    RemoveHandler Me._BoundControl.SizeChanged, AddressOf Me.ControlSizeChanged
                     Me._BoundControlDockStyle = Value.Dock
                     Me.AddGlyphsToSurface()
                     'Now the initial calculations
@@ -1013,7 +1014,7 @@ Partial Public Class SizeControl
                 ' bound control's position before the new bounds are applied.
                 If Me._BoundControl.Parent.PointToScreen(Me._BoundControl.Location).Y < VCtlToSnap.ScreenLoc.Y Then
                     'Start at our Top and go to the bottom of the SnapCtl
-                    VLeftStartY = currLocation.X
+                    VLeftStartY = currLocation.Y
                     VRightEndY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y + VCtlToSnap.Size.Height
                 Else
                     'Start at the top of the snapCtl and go to the bottom of our snap box
@@ -1082,7 +1083,7 @@ Partial Public Class SizeControl
                 VRightStartX = VLeftStartX
                 If Me._BoundControl.Parent.PointToScreen(Me._BoundControl.Location).Y < VCtlToSnap.ScreenLoc.Y Then
                     'Start at our Top and go to the bottom of the SnapCtl
-                    VLeftStartY = currLocation.X
+                    VLeftStartY = currLocation.Y
                     VRightEndY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y + VCtlToSnap.Size.Height
                 Else
                     'Start at the top of the snapCtl and go to the bottom of our snap box
@@ -1125,7 +1126,7 @@ Partial Public Class SizeControl
                 VRightStartX = VLeftStartX
                 If Me._BoundControl.Parent.PointToScreen(Me._BoundControl.Location).Y < VCtlToSnap.ScreenLoc.Y Then
                     'Start at our Top and go to the bottom of the SnapCtl
-                    VLeftStartY = currLocation.X
+                    VLeftStartY = currLocation.Y
                     VRightEndY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y + VCtlToSnap.Size.Height
                 Else
                     'Start at the top of the snapCtl and go to the bottom of our snap box
@@ -1147,7 +1148,7 @@ Partial Public Class SizeControl
                 VRightStartX = VLeftStartX
                 If Me._BoundControl.Parent.PointToScreen(Me._BoundControl.Location).Y < VCtlToSnap.ScreenLoc.Y Then
                     'Start at our Top and go to the bottom of the SnapCtl
-                    VLeftStartY = currLocation.X
+                    VLeftStartY = currLocation.Y
                     VRightEndY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y + VCtlToSnap.Size.Height
                 Else
                     'Start at the top of the snapCtl and go to the bottom of our snap box
@@ -1210,7 +1211,7 @@ Partial Public Class SizeControl
                 VRightStartX = VLeftStartX
                 If Me._BoundControl.Parent.PointToScreen(Me._BoundControl.Location).Y < VCtlToSnap.ScreenLoc.Y Then
                     'Start at our Top and go to the bottom of the SnapCtl
-                    VLeftStartY = currLocation.X
+                    VLeftStartY = currLocation.Y
                     VRightEndY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y + VCtlToSnap.Size.Height
                 Else
                     'Start at the top of the snapCtl and go to the bottom of our snap box
@@ -1250,7 +1251,7 @@ Partial Public Class SizeControl
                 VRightStartX = VLeftStartX
                 If Me._BoundControl.Parent.PointToScreen(Me._BoundControl.Location).Y < VCtlToSnap.ScreenLoc.Y Then
                     'Start at our Top and go to the bottom of the SnapCtl
-                    VLeftStartY = currLocation.X
+                    VLeftStartY = currLocation.Y
                     VRightEndY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y + VCtlToSnap.Size.Height
                 Else
                     'Start at the top of the snapCtl and go to the bottom of our snap box

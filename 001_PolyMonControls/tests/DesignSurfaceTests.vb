@@ -70,6 +70,10 @@ Public Class DesignSurfaceTests
         Assert.Equal(AnchorStyles.Top Or AnchorStyles.Right, target.Anchor)
         ' The glyph stays in front, so the control can be dragged again.
         Assert.Equal(0, surface.Controls.GetChildIndex(glyph))
+        ' A right click on the glyph starts no drag, so its mouse-up leaves the control where it is.
+        Raise(glyph, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        Assert.Same(box, target.Parent)
+        Assert.Equal(New Point(20, 20), target.Location)
     End Sub
 
     ''' <summary>

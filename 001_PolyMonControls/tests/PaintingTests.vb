@@ -98,6 +98,12 @@ Public Class PaintingTests
         Assert.Equal(New Size(flat.Height, flat.Width), label.Size)
         Dim text As Rectangle = BoundsOf(Render(label), Color.Black)
         Assert.True(text.Height > text.Width AndAlso label.ClientRectangle.Contains(text), text.ToString())
+
+        ' The paint event's Graphics belongs to the caller, who can still draw with it afterwards.
+        Using bmp As New Bitmap(label.Width, label.Height), g As Graphics = Graphics.FromImage(bmp)
+            Raise(label, "OnPaint", New PaintEventArgs(g, label.ClientRectangle))
+            g.FillRectangle(Brushes.Red, 0, 0, 1, 1)
+        End Using
     End Sub
 
     <Fact>
