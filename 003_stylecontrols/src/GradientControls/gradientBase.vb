@@ -155,13 +155,20 @@ Public Class gradientBase
             ' can be drawn, so the border never covers the text area.
             g.ExcludeClip(r1)
             If UseGradientBorderStyle Then
-                g.FillRectangle(borderStyle.ToLinearGradientBrush(e.ClipRectangle), e.ClipRectangle)
+                Using border_brush As Brush = borderStyle.ToLinearGradientBrush(e.ClipRectangle)
+                    g.FillRectangle(border_brush, e.ClipRectangle)
+                End Using
             Else
-                g.FillRectangle(New SolidBrush(BorderColor), e.ClipRectangle)
+                Using border_brush As New SolidBrush(BorderColor)
+                    g.FillRectangle(border_brush, e.ClipRectangle)
+                End Using
             End If
 
         Catch ex As Exception
         End Try
+        lgbrush.Dispose()
+        font_color.Dispose()
+        sf.Dispose()
     End Sub
 #End Region
 

@@ -62,11 +62,12 @@ Partial Public Class ColorReplacer
     ''' result by then.
     ''' </summary>
     Public Function RunReplace(ByVal save As Boolean, Optional ByVal SaveTo As String = "") As Image
+        Dim newimg As Bitmap = Nothing
         Try
             EditedPoints = PixelSearch()
             Dim count As Integer = 0
 
-            Dim newimg As Bitmap = New Bitmap(image)
+            newimg = New Bitmap(image)
 
             Do Until count = EditedPoints.Count
                 newimg.SetPixel(EditedPoints(count).X, EditedPoints(count).Y, NewColor)
@@ -79,6 +80,7 @@ Partial Public Class ColorReplacer
             End If
             Return newimg
         Catch ex As Exception
+            If newimg IsNot Nothing Then newimg.Dispose()
             Return image
         End Try
     End Function

@@ -29,8 +29,19 @@ Namespace controls.templates
     End Sub
 
 
+    ''' <summary>
+    ''' The worker runs on another thread, so the browser and the url box are used on the thread
+    ''' that owns them.
+    ''' </summary>
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        WebBrowser.Navigate(UrlContainer.Text)
+        Me.Invoke(New MethodInvoker(Sub() WebBrowser.Navigate(UrlContainer.Text)))
+    End Sub
+
+    ''' <summary>
+    ''' A navigation that failed is shown to the user.
+    ''' </summary>
+    Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then MessageBox.Show(e.Error.Message)
     End Sub
 End Class
 End Namespace
