@@ -324,7 +324,7 @@ Partial Public Class MoveControl
     Dim RLdx As Integer = 0
     Dim RRdx As Integer = 0
 
-    Dim LLClosest As ClosestPointsX = ClosestPointsX.LeftLeft
+    Dim LClosestPoints As ClosestPointsX = ClosestPointsX.LeftLeft
     Dim LClosestDelta As Integer = Integer.MaxValue
     Dim LClosestDeltaLast As Integer = LClosestDelta
     Dim LClosestCtl As SnapControl = Nothing
@@ -334,7 +334,7 @@ Partial Public Class MoveControl
     Dim BTdy As Integer = 0
     Dim BBdy As Integer = 0
 
-    Dim TTClosest As ClosestPointsY = ClosestPointsY.TopTop
+    Dim TClosestPoints As ClosestPointsY = ClosestPointsY.TopTop
     Dim TClosestDelta As Integer = Integer.MaxValue
     Dim TClosestDeltaLast As Integer = TClosestDelta
     Dim TClosestCtl As SnapControl = Nothing
@@ -350,22 +350,22 @@ Partial Public Class MoveControl
     For Each ctlBounds As SnapControl In Controls
       LLdx = Math.Abs(CurrScreenLoc.X - ctlBounds.ScreenLoc.X)
       If LLdx < LClosestDelta Then
-        LLClosest = ClosestPointsX.LeftLeft
+        LClosestPoints = ClosestPointsX.LeftLeft
         LClosestDelta = LLdx
       End If
       LRdx = Math.Abs(CurrScreenLoc.X - (ctlBounds.ScreenLoc.X + ctlBounds.Size.Width))
       If LRdx < LClosestDelta Then
-        LLClosest = ClosestPointsX.LeftRight
+        LClosestPoints = ClosestPointsX.LeftRight
         LClosestDelta = LRdx
       End If
       RLdx = Math.Abs(ctlBounds.ScreenLoc.X - (CurrScreenLoc.X + CurrSize.Width))
       If RLdx < LClosestDelta Then
-        LLClosest = ClosestPointsX.RightLeft
+        LClosestPoints = ClosestPointsX.RightLeft
         LClosestDelta = RLdx
       End If
       RRdx = Math.Abs((ctlBounds.ScreenLoc.X + ctlBounds.Size.Width) - (CurrScreenLoc.X + CurrSize.Width))
       If RRdx < LClosestDelta Then
-        LLClosest = ClosestPointsX.RightRight
+        LClosestPoints = ClosestPointsX.RightRight
         LClosestDelta = RRdx
       End If
 
@@ -376,7 +376,7 @@ Partial Public Class MoveControl
         If LClosestDelta < LClosestDeltaLast Then
           VSnapLine = True
           LClosestCtl = ctlBounds
-          Select Case LLClosest
+          Select Case LClosestPoints
             Case ClosestPointsX.LeftLeft
               AdjustedScreenLoc.X = ctlBounds.ScreenLoc.X
             Case ClosestPointsX.LeftRight
@@ -392,22 +392,22 @@ Partial Public Class MoveControl
 
       TTdy = Math.Abs(CurrScreenLoc.Y - ctlBounds.ScreenLoc.Y)
       If TTdy < TClosestDelta Then
-        TTClosest = ClosestPointsY.TopTop
+        TClosestPoints = ClosestPointsY.TopTop
         TClosestDelta = TTdy
       End If
       TBdy = Math.Abs(CurrScreenLoc.Y - (ctlBounds.ScreenLoc.Y + ctlBounds.Size.Height))
       If TBdy < TClosestDelta Then
-        TTClosest = ClosestPointsY.TopBottom
+        TClosestPoints = ClosestPointsY.TopBottom
         TClosestDelta = TBdy
       End If
       BTdy = Math.Abs((CurrScreenLoc.Y + CurrSize.Height) - ctlBounds.ScreenLoc.Y)
       If BTdy < TClosestDelta Then
-        TTClosest = ClosestPointsY.BottomTop
+        TClosestPoints = ClosestPointsY.BottomTop
         TClosestDelta = BTdy
       End If
       BBdy = Math.Abs((CurrScreenLoc.Y + CurrSize.Height) - (ctlBounds.ScreenLoc.Y + ctlBounds.Size.Height))
       If BBdy < TClosestDelta Then
-        TTClosest = ClosestPointsY.BottomBottom
+        TClosestPoints = ClosestPointsY.BottomBottom
         TClosestDelta = BBdy
       End If
 
@@ -415,7 +415,7 @@ Partial Public Class MoveControl
         If TClosestDelta < TClosestDeltaLast Then
           HSnapLine = True
           TClosestCtl = ctlBounds
-          Select Case TTClosest
+          Select Case TClosestPoints
             Case ClosestPointsY.TopTop
               AdjustedScreenLoc.Y = ctlBounds.ScreenLoc.Y
             Case ClosestPointsY.TopBottom
@@ -443,7 +443,7 @@ Partial Public Class MoveControl
         VSnapLineTopY = LClosestCtl.ScreenLoc.Y
         VSnapLineBottomY = AdjustedScreenLoc.Y + CurrSize.Height
       End If
-      Select Case LLClosest
+      Select Case LClosestPoints
         Case ClosestPointsX.LeftLeft
           VSnapLineX = LClosestCtl.ScreenLoc.X - 1
         Case ClosestPointsX.LeftRight
@@ -468,7 +468,7 @@ Partial Public Class MoveControl
         HSnapLineLeftX = TClosestCtl.ScreenLoc.X
         HSnapLineRightX = AdjustedScreenLoc.X + CurrSize.Width
       End If
-      Select Case TTClosest
+      Select Case TClosestPoints
         Case ClosestPointsY.TopTop
           HSnapLineY = TClosestCtl.ScreenLoc.Y - 1
         Case ClosestPointsY.TopBottom
@@ -500,7 +500,7 @@ Partial Public Class MoveControl
   ''' </summary>
   Private Sub MouseDown_MoveGlyph(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
     If e.Button = MouseButtons.Left AndAlso Not _IsMoving Then
-      Dim CurrCtlScreenLoc As Point = _BoundControl.Location
+      Dim CurrCtlLoc As Point = _BoundControl.Location
       _BoundControl.Hide()
       _BoundControl.SuspendLayout()
       _BoundControl.Dock = DockStyle.None
@@ -511,17 +511,17 @@ Partial Public Class MoveControl
         ' The location is converted from the old parent's client space to the design surface
         ' client space via screen coordinates, so the control does not jump when it changes
         ' parent.
-        CurrCtlScreenLoc = _DesignSurface.PointToClient(_BoundControl.Parent.PointToScreen(CurrCtlScreenLoc))
+        CurrCtlLoc = _DesignSurface.PointToClient(_BoundControl.Parent.PointToScreen(CurrCtlLoc))
         _BoundControl.Parent.Controls.Remove(_BoundControl)
         _DesignSurface.Controls.Add(_BoundControl)
-        _BoundControl.Location = CurrCtlScreenLoc
+        _BoundControl.Location = CurrCtlLoc
         _BoundControl.BringToFront()
       End If
       ' The mouse and control start positions are both kept in screen coordinates. Each move
       ' applies the mouse delta to the start position, which preserves where inside the glyph the
       ' user grabbed.
       _MoveStartMouseLocationScr = Control.MousePosition
-      _MoveStartCtlLocationScr = _DesignSurface.PointToScreen(CurrCtlScreenLoc)
+      _MoveStartCtlLocationScr = _DesignSurface.PointToScreen(CurrCtlLoc)
       _IsMoving = True
       _BoundControl.ResumeLayout()
       _BoundControl.Show()
@@ -559,7 +559,7 @@ Partial Public Class MoveControl
   Private Sub MouseMove_MoveGlyph(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
     If _IsMoving Then
       Dim CurrMouseLocationScr As Point = Control.MousePosition
-      Dim CurrMouseLocationDelta As New Point(CurrMouseLocationScr.X - _MoveStartMouseLocationScr.X, Control.MousePosition.Y - _MoveStartMouseLocationScr.Y)
+      Dim CurrMouseLocationDelta As New Point(CurrMouseLocationScr.X - _MoveStartMouseLocationScr.X, CurrMouseLocationScr.Y - _MoveStartMouseLocationScr.Y)
       If CurrMouseLocationDelta.X = 0 AndAlso CurrMouseLocationDelta.Y = 0 Then
         Return
       End If

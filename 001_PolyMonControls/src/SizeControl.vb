@@ -654,7 +654,7 @@ Partial Public Class SizeControl
         Dim SmallestVVariant As ClosestPointsX = ClosestPointsX.LeftLeft
         Dim SmallestVRight As Integer = Int32.MaxValue
         Dim SmallestV As Integer = SmallestVRight
-        Dim VilliantClosestControl As SnapControl = Nothing
+        Dim VClosestControl As SnapControl = Nothing
 
         'For the horizontal snapping. The sign changes with different subtraction of the control size
         Dim SmallestHVariant As ClosestPointsY = ClosestPointsY.TopTop
@@ -662,7 +662,7 @@ Partial Public Class SizeControl
         Dim SmallestH As Integer = SmallestHBottom
         Dim TempSmallHBottomBottom As Integer
         Dim TempSmallHBottomTop As Integer
-        Dim HilliantClosestControl As SnapControl = Nothing
+        Dim HClosestControl As SnapControl = Nothing
 
         ReturnPoint.X = CurrScreenLoc.X
         ReturnPoint.Y = CurrScreenLoc.Y
@@ -693,7 +693,7 @@ Partial Public Class SizeControl
             If SmallestVRight < Me._ProximitySnap AndAlso (SmallestVRight < SmallestV) Then
                 'We compared and found one that should snap
                 VSnapLine = True
-                VilliantClosestControl = CurrControl
+                VClosestControl = CurrControl
                 Select Case SmallestVVariant
                     Case Is = ClosestPointsX.LeftLeft
                         'Snapping our sizing control to the left
@@ -739,7 +739,7 @@ Partial Public Class SizeControl
             If SmallestHBottom < Me._ProximitySnap AndAlso (SmallestHBottom < SmallestH) Then
                 'We compared and something should snap
                 HSnapLine = True
-                HilliantClosestControl = CurrControl
+                HClosestControl = CurrControl
                 Select Case SmallestHVariant
                     Case Is = ClosestPointsY.TopTop
                         'Snapping our sizing control to the top
@@ -765,25 +765,25 @@ Partial Public Class SizeControl
             Dim EndY As Integer = 0
             ' The line runs from the higher of the two tops down to the other box's bottom, so it
             ' spans both boxes.
-            If CurrScreenLoc.Y < VilliantClosestControl.ScreenLoc.Y Then
+            If CurrScreenLoc.Y < VClosestControl.ScreenLoc.Y Then
                 'Drawing from our top of the new control to the bottom of the existing control
                 StartY = ReturnPoint.Y
-                EndY = VilliantClosestControl.ScreenLoc.Y + VilliantClosestControl.Size.Height
+                EndY = VClosestControl.ScreenLoc.Y + VClosestControl.Size.Height
             Else
                 'Drawing from the top of the existing control to the bottom of our new control
-                StartY = VilliantClosestControl.ScreenLoc.Y
+                StartY = VClosestControl.ScreenLoc.Y
                 EndY = ReturnPoint.Y + CurrSize.Height
             End If
 
             Select Case SmallestVVariant
                 Case Is = ClosestPointsX.LeftLeft
-                    StartX = VilliantClosestControl.ScreenLoc.X - 1
+                    StartX = VClosestControl.ScreenLoc.X - 1
                 Case Is = ClosestPointsX.LeftRight
                     'Snapping our sizing control to the left, but at the right boundary
-                    StartX = VilliantClosestControl.ScreenLoc.X + VilliantClosestControl.Size.Width
+                    StartX = VClosestControl.ScreenLoc.X + VClosestControl.Size.Width
                 Case Is = ClosestPointsX.RightLeft
                     'Snapping our sizing control to the right, but at the left boundary
-                    StartX = VilliantClosestControl.ScreenLoc.X
+                    StartX = VClosestControl.ScreenLoc.X
                 Case Is = ClosestPointsX.RightRight
                     'Snapping our sizing control to the right
                     StartX = ReturnPoint.X + CurrSize.Width
@@ -797,26 +797,26 @@ Partial Public Class SizeControl
             Dim StartX As Integer = 0
             Dim StartY As Integer = 0
             Dim EndX As Integer = 0
-            If CurrScreenLoc.X < HilliantClosestControl.ScreenLoc.X Then
+            If CurrScreenLoc.X < HClosestControl.ScreenLoc.X Then
                 StartX = ReturnPoint.X
-                EndX = HilliantClosestControl.ScreenLoc.X + HilliantClosestControl.Size.Width
+                EndX = HClosestControl.ScreenLoc.X + HClosestControl.Size.Width
             Else
-                StartX = HilliantClosestControl.ScreenLoc.X
+                StartX = HClosestControl.ScreenLoc.X
                 EndX = ReturnPoint.X + CurrSize.Width
             End If
 
             Select Case SmallestHVariant
                 Case Is = ClosestPointsY.TopTop
-                    StartY = HilliantClosestControl.ScreenLoc.Y - 1
+                    StartY = HClosestControl.ScreenLoc.Y - 1
                 Case Is = ClosestPointsY.TopBottom
                     'Snapping our sizing control to the top, but at the bottom boundary
-                    StartY = HilliantClosestControl.ScreenLoc.Y + HilliantClosestControl.Size.Height
+                    StartY = HClosestControl.ScreenLoc.Y + HClosestControl.Size.Height
                 Case Is = ClosestPointsY.BottomTop
                     'Snapping our sizing control to the bottom, but at the top boundary
-                    StartY = HilliantClosestControl.ScreenLoc.Y
+                    StartY = HClosestControl.ScreenLoc.Y
                 Case Is = ClosestPointsY.BottomBottom
                     'Snapping our sizing control to the bottom
-                    StartY = HilliantClosestControl.ScreenLoc.Y + HilliantClosestControl.Size.Height
+                    StartY = HClosestControl.ScreenLoc.Y + HClosestControl.Size.Height
             End Select
 
             HSnapLineStart = Me._DesignSurface.PointToClient(New Point(StartX, StartY))
@@ -959,9 +959,9 @@ Partial Public Class SizeControl
         Dim currSize As Size                        'Size of the control we're resizing
         Dim currLocationDiff As Point                      'This is the difference between our start mouse position and current. 
         Dim VSnapLine As Boolean = False            'This indicates whether we have a vertical snap line or not
-        Dim XMovingEdge, YMovingEdge As New Point   'For drawing our snap lines
+        Dim VSnapLineStart, VSnapLineEnd As New Point   'For drawing our snap lines
         Dim HSnapLine As Boolean = False            'This indicates whether we have a horizontal snap line or not
-        Dim HLeftLineStart, HLeftLineEnd As New Point 'For drawing our snap lines
+        Dim HSnapLineStart, HSnapLineEnd As New Point 'For drawing our snap lines
         'Move Offsets
         Dim SnapOffsetX As Integer = 0
         Dim SnapOffsetY As Integer = 0
@@ -989,7 +989,7 @@ Partial Public Class SizeControl
         SnapOffsetY = 0
         ProximitySnapX = False
         ProximitySnapY = False
-        'Inticipate our changes (find our offset)
+        'Anticipate our changes (find our offset)
         If sender Is Me._TopLeftBox Then
             ' Left and top handles move the location by the delta and take the same amount from
             ' the size, so the opposite edge stays put. Example: start X 50 and width 100, dragged
@@ -1021,8 +1021,8 @@ Partial Public Class SizeControl
                     VLeftStartY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y
                     VRightEndY = currLocation.Y + currSize.Height
                 End If
-                XMovingEdge = New Point(VLeftStartX, VLeftStartY)
-                YMovingEdge = New Point(VRightStartX, VRightEndY)
+                VSnapLineStart = New Point(VLeftStartX, VLeftStartY)
+                VSnapLineEnd = New Point(VRightStartX, VRightEndY)
             End If
             ProximitySnapY = Me.FindProximitySnapY(Me._BoundControl.Parent.PointToScreen(currLocation).Y, Me._DesignerControls, SnapOffsetY, HCtlToSnap)
             If ProximitySnapY Then
@@ -1040,8 +1040,8 @@ Partial Public Class SizeControl
                     HTopStartX = Me._BoundControl.Parent.PointToClient(HCtlToSnap.ScreenLoc).X
                     HBottomEndX = currLocation.X + currSize.Width
                 End If
-                HLeftLineStart = New Point(HTopStartX, HTopStartY)
-                HLeftLineEnd = New Point(HBottomEndX, HBottomStartY)
+                HSnapLineStart = New Point(HTopStartX, HTopStartY)
+                HSnapLineEnd = New Point(HBottomEndX, HBottomStartY)
             End If
         ElseIf sender Is Me._TopCenterBox Then
             currLocation = New Point(Me._ResizeStartCtlLocation.X, _
@@ -1064,8 +1064,8 @@ Partial Public Class SizeControl
                     HTopStartX = Me._BoundControl.Parent.PointToClient(HCtlToSnap.ScreenLoc).X
                     HBottomEndX = currLocation.X + currSize.Width
                 End If
-                HLeftLineStart = New Point(HTopStartX, HTopStartY)
-                HLeftLineEnd = New Point(HBottomEndX, HBottomStartY)
+                HSnapLineStart = New Point(HTopStartX, HTopStartY)
+                HSnapLineEnd = New Point(HBottomEndX, HBottomStartY)
             End If
         ElseIf sender Is Me._TopRightBox Then
             currLocation = New Point(Me._ResizeStartCtlLocation.X, _
@@ -1090,8 +1090,8 @@ Partial Public Class SizeControl
                     VLeftStartY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y
                     VRightEndY = currLocation.Y + currSize.Height
                 End If
-                XMovingEdge = New Point(VLeftStartX, VLeftStartY)
-                YMovingEdge = New Point(VRightStartX, VRightEndY)
+                VSnapLineStart = New Point(VLeftStartX, VLeftStartY)
+                VSnapLineEnd = New Point(VRightStartX, VRightEndY)
             End If
             ProximitySnapY = Me.FindProximitySnapY(Me._BoundControl.Parent.PointToScreen(currLocation).Y, Me._DesignerControls, SnapOffsetY, HCtlToSnap)
             If ProximitySnapY Then
@@ -1109,8 +1109,8 @@ Partial Public Class SizeControl
                     HTopStartX = Me._BoundControl.Parent.PointToClient(HCtlToSnap.ScreenLoc).X
                     HBottomEndX = currLocation.X + currSize.Width
                 End If
-                HLeftLineStart = New Point(HTopStartX, HTopStartY)
-                HLeftLineEnd = New Point(HBottomEndX, HBottomStartY)
+                HSnapLineStart = New Point(HTopStartX, HTopStartY)
+                HSnapLineEnd = New Point(HBottomEndX, HBottomStartY)
             End If
         ElseIf sender Is Me._MiddleRightBox Then
             ' This handle never moves the location, so the current location equals the one
@@ -1133,8 +1133,8 @@ Partial Public Class SizeControl
                     VLeftStartY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y
                     VRightEndY = currLocation.Y + currSize.Height
                 End If
-                XMovingEdge = New Point(VLeftStartX, VLeftStartY)
-                YMovingEdge = New Point(VRightStartX, VRightEndY)
+                VSnapLineStart = New Point(VLeftStartX, VLeftStartY)
+                VSnapLineEnd = New Point(VRightStartX, VRightEndY)
             End If
         ElseIf sender Is Me._BottomRightBox Then
             currLocation = Me._BoundControl.Location
@@ -1155,11 +1155,11 @@ Partial Public Class SizeControl
                     VLeftStartY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y
                     VRightEndY = currLocation.Y + currSize.Height
                 End If
-                XMovingEdge = New Point(VLeftStartX, VLeftStartY)
-                YMovingEdge = New Point(VRightStartX, VRightEndY)
+                VSnapLineStart = New Point(VLeftStartX, VLeftStartY)
+                VSnapLineEnd = New Point(VRightStartX, VRightEndY)
             End If
-            ProximitySnapX = Me.FindProximitySnapY(Me._BoundControl.Parent.PointToScreen(currLocation).Y + currSize.Height, Me._DesignerControls, SnapOffsetY, HCtlToSnap)
-            If ProximitySnapX Then
+            ProximitySnapY = Me.FindProximitySnapY(Me._BoundControl.Parent.PointToScreen(currLocation).Y + currSize.Height, Me._DesignerControls, SnapOffsetY, HCtlToSnap)
+            If ProximitySnapY Then
                 currSize.Height = currSize.Height + SnapOffsetY
                 HSnapLine = True
                 HTopStartY = currLocation.Y + currSize.Height + 1
@@ -1173,14 +1173,14 @@ Partial Public Class SizeControl
                     HTopStartX = Me._BoundControl.Parent.PointToClient(HCtlToSnap.ScreenLoc).X
                     HBottomEndX = currLocation.X + currSize.Width
                 End If
-                HLeftLineStart = New Point(HTopStartX, HTopStartY)
-                HLeftLineEnd = New Point(HBottomEndX, HBottomStartY)
+                HSnapLineStart = New Point(HTopStartX, HTopStartY)
+                HSnapLineEnd = New Point(HBottomEndX, HBottomStartY)
             End If
         ElseIf sender Is Me._BottomCenterBox Then
             currLocation = Me._BoundControl.Location
             currSize = New Size(Me._ResizeStartCtlSize.Width, Me._ResizeStartCtlSize.Height + currLocationDiff.Y)
-            ProximitySnapX = Me.FindProximitySnapY(Me._BoundControl.Parent.PointToScreen(currLocation).Y + currSize.Height, Me._DesignerControls, SnapOffsetY, HCtlToSnap)
-            If ProximitySnapX Then
+            ProximitySnapY = Me.FindProximitySnapY(Me._BoundControl.Parent.PointToScreen(currLocation).Y + currSize.Height, Me._DesignerControls, SnapOffsetY, HCtlToSnap)
+            If ProximitySnapY Then
                 currSize.Height = currSize.Height + SnapOffsetY
                 HSnapLine = True
                 HTopStartY = currLocation.Y + currSize.Height + 1
@@ -1194,8 +1194,8 @@ Partial Public Class SizeControl
                     HTopStartX = Me._BoundControl.Parent.PointToClient(HCtlToSnap.ScreenLoc).X
                     HBottomEndX = currLocation.X + currSize.Width
                 End If
-                HLeftLineStart = New Point(HTopStartX, HTopStartY)
-                HLeftLineEnd = New Point(HBottomEndX, HBottomStartY)
+                HSnapLineStart = New Point(HTopStartX, HTopStartY)
+                HSnapLineEnd = New Point(HBottomEndX, HBottomStartY)
             End If
         ElseIf sender Is Me._BottomLeftBox Then
             currLocation = New Point(Me._ResizeStartCtlLocation.X + currLocationDiff.X, _
@@ -1218,11 +1218,11 @@ Partial Public Class SizeControl
                     VLeftStartY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y
                     VRightEndY = currLocation.Y + currSize.Height
                 End If
-                XMovingEdge = New Point(VLeftStartX, VLeftStartY)
-                YMovingEdge = New Point(VRightStartX, VRightEndY)
+                VSnapLineStart = New Point(VLeftStartX, VLeftStartY)
+                VSnapLineEnd = New Point(VRightStartX, VRightEndY)
             End If
-            ProximitySnapX = Me.FindProximitySnapY(Me._BoundControl.Parent.PointToScreen(currLocation).Y + currSize.Height, Me._DesignerControls, SnapOffsetY, HCtlToSnap)
-            If ProximitySnapX Then
+            ProximitySnapY = Me.FindProximitySnapY(Me._BoundControl.Parent.PointToScreen(currLocation).Y + currSize.Height, Me._DesignerControls, SnapOffsetY, HCtlToSnap)
+            If ProximitySnapY Then
                 currSize.Height = currSize.Height + SnapOffsetY
                 HSnapLine = True
                 HTopStartY = currLocation.Y + currSize.Height + 1
@@ -1236,8 +1236,8 @@ Partial Public Class SizeControl
                     HTopStartX = Me._BoundControl.Parent.PointToClient(HCtlToSnap.ScreenLoc).X
                     HBottomEndX = currLocation.X + currSize.Width
                 End If
-                HLeftLineStart = New Point(HTopStartX, HTopStartY)
-                HLeftLineEnd = New Point(HBottomEndX, HBottomStartY)
+                HSnapLineStart = New Point(HTopStartX, HTopStartY)
+                HSnapLineEnd = New Point(HBottomEndX, HBottomStartY)
             End If
         ElseIf sender Is Me._MiddleLeftBox Then
             currLocation = New Point(Me._ResizeStartCtlLocation.X + currLocationDiff.X, Me._ResizeStartCtlLocation.Y)
@@ -1258,15 +1258,15 @@ Partial Public Class SizeControl
                     VLeftStartY = Me._BoundControl.Parent.PointToClient(VCtlToSnap.ScreenLoc).Y
                     VRightEndY = currLocation.Y + currSize.Height
                 End If
-                XMovingEdge = New Point(VLeftStartX, VLeftStartY)
-                YMovingEdge = New Point(VRightStartX, VRightEndY)
+                VSnapLineStart = New Point(VLeftStartX, VLeftStartY)
+                VSnapLineEnd = New Point(VRightStartX, VRightEndY)
             End If
         End If
         ' Setting Bounds raises the bound control's LocationChanged and SizeChanged, whose
         ' handlers redraw the glyphs with no snap lines. The call after it runs last and carries
         ' this move's snap-line arguments.
         Me._BoundControl.Bounds = New Rectangle(currLocation, currSize)
-        Me.DrawLayoutGlyphs(VSnapLine, XMovingEdge, YMovingEdge, HSnapLine, HLeftLineStart, HLeftLineEnd)
+        Me.DrawLayoutGlyphs(VSnapLine, VSnapLineStart, VSnapLineEnd, HSnapLine, HSnapLineStart, HSnapLineEnd)
     End Sub
 #End Region
 
