@@ -64,7 +64,7 @@ Imports System.Drawing.Drawing2D, System.ComponentModel
         Size = New System.Drawing.Size(def_Width, def_Height)
         ' The border keeps the panel so its Radius setter can limit the radius against the current
         ' client size.
-        _Border = New GradientPanel.BorderType(DirectCast(Me, Control))
+        _Border = New GradientPanel.BorderType(Me)
         _Background = New GradientPanel.BackgroundType
     End Sub
     ''' <summary>
@@ -167,7 +167,7 @@ Imports System.Drawing.Drawing2D, System.ComponentModel
         ' Same limit across the width. It runs after the height check, so the smaller of the two
         ' sides wins.
         If rectD.Width < (borderRadiusD + borderWidthD) * 2 Then borderRadiusD = rectD.Width \ 2 - borderWidthD
-        Diameter = CSng(borderRadiusD * 2)
+        Diameter = borderRadiusD * 2
 
         'Create the outline
         GradientPathD = New GraphicsPath
@@ -179,8 +179,8 @@ Imports System.Drawing.Drawing2D, System.ComponentModel
         ' edge of the stroke on the client edge.
         Left = rectD.X + borderWidthD / 2
         Top = rectD.Y + borderWidthD / 2
-        Width = CSng(rectD.Width - Offset - borderWidthD)
-        Height = CSng(rectD.Height - Offset - borderWidthD)
+        Width = rectD.Width - Offset - borderWidthD
+        Height = rectD.Height - Offset - borderWidthD
 
         'Outline square corners.
         If borderRadiusD <= 0 Then
@@ -228,7 +228,7 @@ Imports System.Drawing.Drawing2D, System.ComponentModel
         'Outline the path.
         If _Border.Width > 0 Then
             Dim penD As System.Drawing.Pen
-            penD = New Pen(_Border.Color, CSng(_Border.Width))
+            penD = New Pen(_Border.Color, _Border.Width)
             ' Centre alignment is what the half-width inset of Left and Top relies on.
             penD.Alignment = PenAlignment.Center
             myG.DrawPath(penD, GradientPathD)

@@ -420,14 +420,14 @@ Public Class LEDGauge
         Dim DarkerColor, LighterColor As Color
 
         'Set the color balance of the LEDs
-        LighterColor = Color.FromArgb(CInt(Math.Min(255, LEDColor.R + 220)), _
-                                 CInt(Math.Min(255, LEDColor.G + 220)), _
-                                 CInt(Math.Min(255, LEDColor.B + 220)))
+        LighterColor = Color.FromArgb(Math.Min(255, LEDColor.R + 220), _
+                                 Math.Min(255, LEDColor.G + 220), _
+                                 Math.Min(255, LEDColor.B + 220))
         ' Each channel is lowered by 150 and clamped at 0, and the result is opaque. Orange
         ' (255,165,0) gives (105,15,0).
-        DarkerColor = Color.FromArgb(CInt(Math.Max(0, LEDColor.R - 150)), _
-                                 CInt(Math.Max(0, LEDColor.G - 150)), _
-                                 CInt(Math.Max(0, LEDColor.B - 150)))
+        DarkerColor = Color.FromArgb(Math.Max(0, LEDColor.R - 150), _
+                                 Math.Max(0, LEDColor.G - 150), _
+                                 Math.Max(0, LEDColor.B - 150))
 
         ColorBalance = New Drawing2D.ColorBlend
         With ColorBalance

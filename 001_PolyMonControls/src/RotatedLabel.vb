@@ -257,7 +257,6 @@ Public Class RotatedLabel
 
         Dim mySize As SizeF = myG.MeasureString(Me.Text, Me.Font)
         textH = mySize.Height
-        mySize = myG.MeasureString(Me.Text, Me.Font)
         textW = mySize.Width
 
         If Me._AutoSize Then
