@@ -14,22 +14,22 @@ Public Class gradientBase
     Private border_size As Integer
     Private border_color As Color
     ''' <summary>
-    ''' s holds the fill gradient. The Gradient properties read and write through it, so replacing
+    ''' _gradientStyle holds the fill gradient. The Gradient properties read and write through it, so replacing
     ''' GradientStyle swaps all of them together.
     ''' </summary>
-    Private s As New style_controls.GradientControls.styles.style
+    Private _gradientStyle As New style_controls.GradientControls.styles.style
     Private _borderStyle As New style_controls.GradientControls.styles.style
     Private _UseGradientBorderStyle As Boolean = False
-    Private x1 As StringAlignment
-    Private y1 As StringAlignment
+    Private _textAlignmentHorizontal As StringAlignment
+    Private _textAlignmentVertical As StringAlignment
 #End Region
 #Region "Properties"
     <RefreshProperties(RefreshProperties.All), Browsable(False)> Public Property GradientStyle() As style_controls.GradientControls.styles.style
         Get
-            Return s
+            Return _gradientStyle
         End Get
         Set(ByVal value As style_controls.GradientControls.styles.style)
-            s = value
+            _gradientStyle = value
             Refresh()
         End Set
     End Property
@@ -56,28 +56,28 @@ Public Class gradientBase
     End Property
     <Category("Appearance"), Description("The array of positions as a decimal, E.G. 0.75, that corresponds to the gradient color of the same index in the multicolor gradient."), MergableProperty(True)> Public Property GradientPositions() As List(Of Single)
         Get
-            Return s.GradientPositions
+            Return _gradientStyle.GradientPositions
         End Get
         Set(ByVal value As List(Of Single))
-            s.GradientPositions = value
+            _gradientStyle.GradientPositions = value
             Refresh()
         End Set
     End Property
     <Category("Appearance"), Description("A generic list of colors that make up the multicolor gradient."), MergableProperty(True)> Public Property GradientColorArray() As List(Of Color)
         Get
-            Return s.GradientColorArray
+            Return _gradientStyle.GradientColorArray
         End Get
         Set(ByVal value As List(Of Color))
-            s.GradientColorArray = value
+            _gradientStyle.GradientColorArray = value
             Refresh()
         End Set
     End Property
     <Category("Appearance"), Description("The angle to rotate the gradient."), DefaultValue(90), MergableProperty(True)> Public Property GradientAngle() As Integer
         Get
-            Return s.GradientAngle
+            Return _gradientStyle.GradientAngle
         End Get
         Set(ByVal value As Integer)
-            s.GradientAngle = value
+            _gradientStyle.GradientAngle = value
             Refresh()
         End Set
     End Property
@@ -101,19 +101,19 @@ Public Class gradientBase
     End Property
     <Category("Appearance"), Description("The distance of the text from the left.")> Public Property TextAlinment_horizantal() As System.Drawing.StringAlignment
         Get
-            Return x1
+            Return _textAlignmentHorizontal
         End Get
         Set(ByVal value As System.Drawing.StringAlignment)
-            x1 = value
+            _textAlignmentHorizontal = value
             Refresh()
         End Set
     End Property
     <Category("Appearance"), Description("The distance of the text from the top.")> Public Property TextAlinment_vertical() As System.Drawing.StringAlignment
         Get
-            Return y1
+            Return _textAlignmentVertical
         End Get
         Set(ByVal value As System.Drawing.StringAlignment)
-            y1 = value
+            _textAlignmentVertical = value
             Refresh()
         End Set
     End Property
@@ -138,15 +138,15 @@ Public Class gradientBase
         sf.LineAlignment = TextAlinment_vertical
         sf.Alignment = TextAlinment_horizantal
         Dim g As Graphics = e.Graphics
-        Dim lgbrush As New Drawing2D.LinearGradientBrush(r, BackColor, BackColor, s.GradientAngle)
+        Dim lgbrush As New Drawing2D.LinearGradientBrush(r, BackColor, BackColor, _gradientStyle.GradientAngle)
         Dim font_color As New SolidBrush(Me.ForeColor)
         Try
             ' With fewer than two colours or positions the brush stays solid BackColor. The two
             ' lists must be the same length, start at 0 and end at 1. Otherwise the assignment
             ' throws and the catch skips the rest of the paint.
-            If s.GradientColorArray.Count >= 2 And s.GradientPositions.Count >= 2 Then
-                cb.Colors = s.GradientColorArray.ToArray
-                cb.Positions = s.GradientPositions.ToArray
+            If _gradientStyle.GradientColorArray.Count >= 2 And _gradientStyle.GradientPositions.Count >= 2 Then
+                cb.Colors = _gradientStyle.GradientColorArray.ToArray
+                cb.Positions = _gradientStyle.GradientPositions.ToArray
                 lgbrush.InterpolationColors = cb
             End If
             g.FillRectangle(lgbrush, r)

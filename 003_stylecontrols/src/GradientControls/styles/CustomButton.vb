@@ -21,32 +21,32 @@ Public Class CustomButton
     ''' Normal goes to Enter on enter or hover, to Pressed on mouse down, back to Enter on mouse up
     ''' and to Normal on leave.
     ''' </summary>
-    Private Sub GradientBase1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
+    Private Sub CustomButton_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         ' Turning DoAnimate off freezes whatever style is showing, including the pressed one.
         If DoAnimate = True Then
             GradientStyle = PredefinedStyles.buttonPressed
         End If
     End Sub
 
-    Private Sub GradientBase1_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
+    Private Sub CustomButton_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
         If DoAnimate = True Then
             GradientStyle = PredefinedStyles.ButtonEnter
         End If
     End Sub
 
-    Private Sub GradientBase1_MouseHover(sender As Object, e As EventArgs) Handles Me.MouseHover
+    Private Sub CustomButton_MouseHover(sender As Object, e As EventArgs) Handles Me.MouseHover
         If DoAnimate = True Then
             GradientStyle = PredefinedStyles.ButtonEnter
         End If
     End Sub
 
-    Private Sub GradientBase1_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
+    Private Sub CustomButton_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
         If DoAnimate = True Then
             GradientStyle = PredefinedStyles.ButtonNormal
         End If
     End Sub
 
-    Private Sub GradientBase1_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
+    Private Sub CustomButton_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
         If DoAnimate = True Then
             GradientStyle = PredefinedStyles.ButtonEnter
         End If

@@ -79,38 +79,38 @@ Namespace GradientControls.styles
         <Category("Appearance"), Description("The array of positions as a decimal, E.G. 0.75, that corresponds to the gradient color of the same index in the multicolor gradient.")>
         Public Property GradientPositions As List(Of Single)
             Get
-                Return p
+                Return _positions
             End Get
             Set(value As List(Of Single))
                 ' Invalid lists are ignored; valid ones are stored by reference, not copied.
                 If validate(value) Then
-                    p = value
+                    _positions = value
                 End If
             End Set
         End Property
         <Category("Appearance"), Description("A generic list of colors that make up the multicolor gradient.")>
         Public Property GradientColorArray As List(Of Color)
             Get
-                Return colo
+                Return _colors
             End Get
             Set(value As List(Of Color))
                 If validate(value) Then
-                    colo = value
+                    _colors = value
                 End If
             End Set
         End Property
         <Category("Appearance"), DefaultValue(90), Description("The angle to rotate the gradient.")>
         Public Property GradientAngle As Integer
             Get
-                Return ang
+                Return _angle
             End Get
             Set(value As Integer)
                 ' Out-of-range angles reset to 90 instead of keeping the old value, e.g. 360 gives
                 ' 90.
                 If validate(value) Then
-                    ang = value
+                    _angle = value
                 Else
-                    ang = 90
+                    _angle = 90
                 End If
             End Set
         End Property
@@ -124,9 +124,8 @@ Namespace GradientControls.styles
             GradientPositions = New List(Of Single)(0)
             GradientAngle = 90
         End Sub
-        Private ang As Integer
-        Private colo As New List(Of Color)(0)
-        Private p As New List(Of Single)(0)
-        Private Const z As Single = 0
+        Private _angle As Integer
+        Private _colors As New List(Of Color)(0)
+        Private _positions As New List(Of Single)(0)
     End Class
 End Namespace
