@@ -4,25 +4,25 @@ Imports System.ComponentModel
 Namespace Imaging
 Partial Public Class ColorReplacer
     Inherits Component
-    Private start, last As Color
+    Private _currentColor, _newColor As Color
     Private pic As Image
 
 
     Property CurrentColor() As Color
         Get
-            Return start
+            Return _currentColor
         End Get
         Set(value As Color)
-            start = value
+            _currentColor = value
 
         End Set
     End Property
     Property NewColor() As Color
         Get
-            Return last
+            Return _newColor
         End Get
         Set(value As Color)
-            last = value
+            _newColor = value
         End Set
     End Property
     Property image() As Image

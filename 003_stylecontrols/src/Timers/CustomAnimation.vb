@@ -7,12 +7,12 @@ Namespace Timers
 ''' </summary>
 Public Class CustomAnimation
     Inherits Timer
-    Private heightC, widthC, image As Integer
+    Private heightC, widthC, imageIndex As Integer
 
     Sub New()
         heightC = 0
         widthC = 0
-        image = 0
+        imageIndex = 0
     End Sub
 
     Sub HeightAnimator(ByVal control As Control, ByVal changeBY As Integer, ByVal changeCenter As Boolean)
@@ -60,11 +60,11 @@ Public Class CustomAnimation
     Sub image_animator(ByVal control As Control, ByVal imagelist As ImageList)
         ' The call after the last image only rewinds, so that image stays for an extra call. An
         ' empty list never sets anything.
-        If image < imagelist.Images.Count Then
-            control.BackgroundImage = imagelist.Images(image)
-            image += 1
+        If imageIndex < imagelist.Images.Count Then
+            control.BackgroundImage = imagelist.Images(imageIndex)
+            imageIndex += 1
         Else
-            image = 0
+            imageIndex = 0
         End If
 
     End Sub

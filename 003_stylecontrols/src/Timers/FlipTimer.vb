@@ -12,11 +12,11 @@ Namespace Timers
     Private flipheight As Boolean
     Private flipwidth As Boolean
 
-    Private h As Integer
-    Private w As Integer
-    Private _h As Integer = 1
-    Private _w As Integer = 1
-    Private c, c1 As Double
+    Private originalHeight As Integer
+    Private originalWidth As Integer
+    Private heightDirection As Integer = 1
+    Private widthDirection As Integer = 1
+    Private leftShift, topShift As Double
 
     ''' <summary>
     ''' Must not be Nothing, because the setter reads its size at once. That size is what the flip
@@ -28,8 +28,8 @@ Namespace Timers
         End Get
         Set(value As Control)
             target = value
-            w = target.Width
-            h = target.Height
+            originalWidth = target.Width
+            originalHeight = target.Height
         End Set
     End Property
     <Description("If true the height will be fliped NOTE: when finished the value will become false")> Public Property Flip_Height() As Boolean
@@ -51,68 +51,68 @@ Namespace Timers
     Private Sub flipTick(sender As Object, e As EventArgs) Handles MyClass.Tick
 
         If Flip_Width = True Then
-            If _w = 1 Then
+            If widthDirection = 1 Then
                 TargetControl.Width -= 1
                 ' Two half steps make one pixel, so the edge moves half as far as the width
                 ' changes and the centre stays put.
-                c += 0.5
-                If c = 1 Then
-                    TargetControl.Left += c
-                    c = 0
+                leftShift += 0.5
+                If leftShift = 1 Then
+                    TargetControl.Left += leftShift
+                    leftShift = 0
                 End If
             End If
             ' Growth overshoots by one, and this check on the next tick clears the flag and steps
             ' back. Example: width 4 goes 3, 2, 1, 0, 1 … 5, then 4.
-            If w + 1 = TargetControl.Width Then
+            If originalWidth + 1 = TargetControl.Width Then
                 flipwidth = False
                 TargetControl.Width -= 1
-                _w = 1
-                c = 0
+                widthDirection = 1
+                leftShift = 0
             End If
-            If _w = -1 Then
+            If widthDirection = -1 Then
                 TargetControl.Width += 1
-                c += -0.5
-                If c = -1 Then
-                    TargetControl.Left += c
-                    c = 0
+                leftShift += -0.5
+                If leftShift = -1 Then
+                    TargetControl.Left += leftShift
+                    leftShift = 0
                 End If
             End If
             If TargetControl.Width = 0 Then
-                _w = -1
+                widthDirection = -1
             End If
         End If
 
 
         If Flip_Height = True Then
-            If _h = 1 Then
+            If heightDirection = 1 Then
                 TargetControl.Height += -1
-                c1 += 0.5
-                If c1 = 1 Then
-                    TargetControl.Top += c1
-                    c1 = 0
+                topShift += 0.5
+                If topShift = 1 Then
+                    TargetControl.Top += topShift
+                    topShift = 0
                 End If
 
             End If
 
             ' Same sequence as the width block, with its own counters, so both can run on the same
             ' tick.
-            If h + 1 = TargetControl.Height Then
+            If originalHeight + 1 = TargetControl.Height Then
                 flipheight = False
                 TargetControl.Height -= 1
-                _h = 1
-                c1 = 0
+                heightDirection = 1
+                topShift = 0
             End If
-            If _h = -1 Then
+            If heightDirection = -1 Then
                 TargetControl.Height += 1
-                c1 += -0.5
-                If c1 = -1 Then
-                    TargetControl.Top += c1
-                    c1 = 0
+                topShift += -0.5
+                If topShift = -1 Then
+                    TargetControl.Top += topShift
+                    topShift = 0
                 End If
 
             End If
             If TargetControl.Height = 0 Then
-                _h = -1
+                heightDirection = -1
             End If
         End If
 

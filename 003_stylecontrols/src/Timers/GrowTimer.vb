@@ -7,8 +7,8 @@ Namespace Timers
 <Description("This timer expands a control when enabaled")> Public Class GrowTimer
     Inherits Timer
     Private target As Control
-    Private growheight1 As Integer
-    Private growwidth1 As Integer
+    Private growheight As Integer
+    Private growwidth As Integer
 
 
 
@@ -23,19 +23,19 @@ Namespace Timers
 
     <Description("The desired end height in pixels")> Public Property MaxHeight() As Integer
         Get
-            Return growheight1
+            Return growheight
         End Get
         Set(ByVal value As Integer)
-            growheight1 = value
+            growheight = value
 
         End Set
     End Property
     <Description("The desired end width in pixels")> Public Property MaxWidth() As Integer
         Get
-            Return growwidth1
+            Return growwidth
         End Get
         Set(ByVal value As Integer)
-            growwidth1 = value
+            growwidth = value
         End Set
     End Property
 

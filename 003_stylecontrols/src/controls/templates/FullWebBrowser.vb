@@ -7,21 +7,21 @@ Namespace controls.templates
     ''' <summary>
     ''' Does nothing when there is no history to go back to.
     ''' </summary>
-    Private Sub CustomButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackButton.Click
+    Private Sub BackButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackButton.Click
         If WebBrowser.CanGoBack Then
             WebBrowser.GoBack()
 
         End If
     End Sub
 
-    Private Sub CustomButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardButton.Click
+    Private Sub ForwardButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ForwardButton.Click
         If WebBrowser.CanGoForward Then
             WebBrowser.GoForward()
 
         End If
     End Sub
 
-    Private Sub CustomButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavigationButton.Click
+    Private Sub NavigationButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavigationButton.Click
         ' RunWorkerAsync throws if the previous navigation is still running, so a second click
         ' must wait for it to finish.
         BackgroundWorker1.RunWorkerAsync()
